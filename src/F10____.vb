@@ -6,8 +6,8 @@ Imports System.IO
 Public Class F10_メイン
     Dim vc As VideoCapture
     Dim xp再生停止区分 As Integer
-    ReadOnly xp作業フォルダ As String = My.Application.Info.DirectoryPath & "\" & "TEMP_DIR"
-    ReadOnly xp履歴ファイル As String = My.Application.Info.DirectoryPath & "\" & "RIREKI.DT"
+    ReadOnly xp作業フォルダ As String = Combine(My.Application.Info.DirectoryPath, "TEMP_DIR")
+    ReadOnly xp履歴ファイル As String = Combine(My.Application.Info.DirectoryPath, "RIREKI.DT")
     Dim DT_ファイル履歴 As DS_DATATSET.DT_参照ファイルDataTable = New DS_DATATSET.DT_参照ファイルDataTable
 
     Private Sub F10_メイン_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -484,9 +484,9 @@ Public Class F10_メイン
                             ' track bar beyond its Maximum.
                             If i > vc.FrameCount Then Exit Do
                             TrackBar_フレーム番号.Value = i
-                            ' The track bar is 1-based and PosFrames is 0-based, so the reader is
-                            ' moved to Value − 1 to match the skip.
-                            vc.Set(VideoCaptureProperties.PosFrames, TrackBar_フレーム番号.Value - 1)
+                            ' Value is the frame shown last (1-based), so the next frame to read
+                            ' is at the 0-based position Value.
+                            vc.Set(VideoCaptureProperties.PosFrames, TrackBar_フレーム番号.Value)
                         End If
                     End If
                 End If
@@ -544,10 +544,10 @@ Public Class F10_メイン
         Try
             ' The file name is built from the date, hour, minute and milliseconds in the work
             ' folder; the extension is added per format below.
-            Dim xp日付文字 As String = xp作業フォルダ & "\" & Format(Now.Date, "yyyyMMdd") & "_" &
+            Dim xp日付文字 As String = Combine(xp作業フォルダ, Format(Now.Date, "yyyyMMdd") & "_" &
                      Format(Now.Hour, "00") &
                      Format(Now.Minute, "00") &
-                     Format(Now.Millisecond, "000")
+                     Format(Now.Millisecond, "000"))
             Dim xp画像形式 As String = CMB_画像形式.Text.ToUpper
 
             Select Case xp画像形式
@@ -619,10 +619,10 @@ Public Class F10_メイン
                 'なし
                 Return sp元画像
             Case 1 To 3
-                ' Centering at (width/2, width/2) with a 90° turn maps pixel (x, y) to (y, width −
-                ' x), so the turned frame fills exactly the swapped rows × cols canvas; e.g. a
-                ' 640×480 frame becomes 480×640 with nothing clipped.
-                Dim center As Point2f = New Point2f(sp元画像.Cols / 2, sp元画像.Cols / 2)
+                ' Centering at ((width − 1)/2, (width − 1)/2) with a 90° turn maps pixel (x, y) to
+                ' (y, width − 1 − x), so the turned frame fills exactly the swapped rows × cols
+                ' canvas; e.g. a 640×480 frame becomes 480×640 with nothing clipped.
+                Dim center As Point2f = New Point2f((sp元画像.Cols - 1) / 2, (sp元画像.Cols - 1) / 2)
 
                 Dim rotateMatrix2 As Mat = Cv2.GetRotationMatrix2D(center, 90, 1)
 
