@@ -50,9 +50,9 @@ Module テスト補助
     End Function
 
     ''' <summary>メインフォームを起動して動画を開く</summary>
-    Function 開いて起動(Optional p As String = Nothing) As F10_メイン
+    Function 開いて起動() As F10_メイン
         Dim f = 起動()
-        呼出(f, "指定動画ファイル処理", If(p, 動画))
+        呼出(f, "指定動画ファイル処理", 動画)
         Return f
     End Function
 
