@@ -883,7 +883,7 @@ Public Class F10_メイン
         For i = FLOW_画像表示.Controls.Count - 1 To 0 Step -1
             PIC_Temp = FLOW_画像表示.Controls(i)
             RemoveHandler PIC_Temp.Click, AddressOf PICK_画像クリック
-            PIC_Temp.Image.Dispose()
+            If PIC_Temp.Image IsNot PIC_動画再生用.Image Then PIC_Temp.Image.Dispose()
             PIC_Temp.Image = Nothing
             PIC_Temp.Dispose()
         Next

@@ -63,7 +63,7 @@ Public Class 画像Tests
             応答(DialogResult.Yes, Sub() f.BTN_画像一括削除.PerformClick())
             Assert.Equal(0, f.FLOW_画像表示.Controls.Count)
             Assert.False(f.BTN_画像拡大.Enabled)
-            f.PIC_動画再生用.Refresh()
+            Assert.Equal(64, f.PIC_動画再生用.Image.Width)
         End Using
     End Sub
 End Class
