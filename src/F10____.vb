@@ -44,6 +44,8 @@ Public Class F10_メイン
     End Sub
 
     Private Sub F10_メイン_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing during playback ends the loop as the stop button does.
+        xp再生停止区分 = 1
         Try
             ' Errors while saving history are swallowed so they cannot block the form from
             ' closing.
@@ -256,6 +258,7 @@ Public Class F10_メイン
         My.Settings.変数_前回フォルダ = GetDirectoryName(LAB_対象ファイルパス.Text)
         My.Settings.Save()
 
+        vc?.Dispose()
         vc = Nothing
         vc = New VideoCapture(LAB_対象ファイルパス.Text, VideoCaptureAPIs.ANY)
         If vc.IsOpened() = False Then
@@ -408,6 +411,7 @@ Public Class F10_メイン
 
                         ' 再生中画像表示
                         PIC_動画再生用.Image = BitmapConverter.ToBitmap(mm_画像回転_MAT)
+                        mm_画像回転_MAT.Dispose()
 
                         PIC_動画再生用.Refresh()
                         i += 1 'フレームを1加算
@@ -916,7 +920,9 @@ Public Class F10_メイン
 
                     ' The captured frame is also shown in the player, rotated the same way as
                     ' during playback.
-                    PIC_動画再生用.Image = BitmapConverter.ToBitmap(m_画像回転(m_Mat))
+                    Dim m_回転MAT As Mat = m_画像回転(m_Mat)
+                    PIC_動画再生用.Image = BitmapConverter.ToBitmap(m_回転MAT)
+                    m_回転MAT.Dispose()
                     If CHK_モノクロ.Checked Then
                         PIC_作成用.Image = m_モノクロ化(PIC_動画再生用.Image)
                     Else

@@ -36,7 +36,8 @@ Public Class 再生Tests
             f.BTN_再生.PerformClick()
             Dim 飛び = 0
             For i = 1 To 残り.Count - 1
-                If 残り(i)(0) > 残り(i - 1)(0) + 1 Then
+                ' 飛ばした直後の記録は前と同じコマを出している
+                If 残り(i)(1) = 残り(i - 1)(1) Then
                     飛び += 1
                 Else
                     Assert.Equal(残り(i)(0) - 1, 残り(i)(1))
@@ -47,12 +48,18 @@ Public Class 再生Tests
     End Sub
 
     <Fact>
-    Sub 停止で再生が途中で終わる()
+    Sub 停止や画面を閉じると再生が途中で終わる()
         Using f = 開いて起動()
-            Dim 残り = 記録(f, Sub() If f.TrackBar_フレーム番号.Value = 10 Then f.BTN_停止.PerformClick())
+            Dim 残り = 記録(f, Sub()
+                               If f.TrackBar_フレーム番号.Value = 10 Then f.BTN_停止.PerformClick()
+                               If f.TrackBar_フレーム番号.Value = 20 Then f.BeginInvoke(New Action(AddressOf f.Close))
+                           End Sub)
             f.BTN_再生.PerformClick()
             Assert.Equal(10, 残り.Last()(0))
             Assert.True(f.BTN_再生.Enabled)
+            f.BTN_再生.PerformClick()
+            Assert.True(f.IsDisposed)
+            Assert.Equal(20, 残り.Last()(0))
         End Using
     End Sub
 End Class
