@@ -363,7 +363,7 @@ Public Class F10_メイン
 
     Private Sub 再生処理()
         Dim sw As New Stopwatch()
-        Dim m_経過秒数 As Double
+        Dim m_経過ミリ秒 As Double
         Dim xp処理済ミリ秒 As Double
         Dim m_開始ミリ秒 As Double
         Dim xp画像番号 As Integer = 0
@@ -459,7 +459,7 @@ Public Class F10_メイン
 
                 ' Target time for frame i on the scaled timeline; in the 5 s example each frame
                 ' gets 5000 / 300 ≈ 16.7 ms, so frame 30 is due at about 500 ms.
-                m_経過秒数 = (m_再生時間 * 1000 / vc.FrameCount * i)    ' 時系列を基に次の経過を算出
+                m_経過ミリ秒 = (m_再生時間 * 1000 / vc.FrameCount * i)    ' 時系列を基に次の経過を算出
                 xp処理済ミリ秒 = sw.ElapsedMilliseconds
                 ' The stopwatch starts at zero from the resume frame, so the start offset is added
                 ' to compare on the same timeline; resuming at frame 150 adds 2500 ms.
@@ -467,7 +467,7 @@ Public Class F10_メイン
 
                 ' Positive means ahead of schedule (sleep), negative means behind; the Double
                 ' difference is rounded to whole milliseconds.
-                xp繰上数 = (m_経過秒数 - xp処理済ミリ秒)
+                xp繰上数 = (m_経過ミリ秒 - xp処理済ミリ秒)
 
                 ' 想定時間より早く処理が進んでいる場合
                 If xp繰上数 > 0 Then
