@@ -282,7 +282,7 @@ Public Class F10_メイン
 
         ' Length is frame count over frame rate; 5400 frames at 30 fps is 180 s and shows as
         ' "3.0分".
-        Dim xp録画時間 As Double = (Convert.ToDouble(vc.FrameCount) / Convert.ToDouble(vc.Fps))
+        Dim xp録画時間 As Double = vc.FrameCount / vc.Fps
         If xp録画時間 >= 60 Then
             xp録画時間 = xp録画時間 / 60
             LAB_録画時間.Text = Format(xp録画時間, "0.0") & "分"
@@ -382,7 +382,7 @@ Public Class F10_メイン
         ' fps clip is scheduled over 300 × 0.5 / 30 = 5 s.
         SPEED = 1 / SPEED
         '動画全体の再生時間を出す
-        Dim m_再生時間 As Double = (Convert.ToDouble(vc.FrameCount * SPEED) / Convert.ToDouble(vc.Fps))
+        Dim m_再生時間 As Double = vc.FrameCount * SPEED / vc.Fps
 
         '開始フレームの再生開始時刻をミリ秒で求める
         m_開始ミリ秒 = m_再生時間 * 1000 / vc.FrameCount * i
